@@ -1576,6 +1576,7 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripComboBox1_TextChanged(sender As Object, e As System.EventArgs) Handles ToolStripComboBox1.TextChanged
+        If ToolStripComboBox1.Text = "" Then Exit Sub
         XferInterval = CInt(ToolStripComboBox1.Text)
         My.Settings.c_box1 = ToolStripComboBox1.Text
         My.Settings.Save()
