@@ -116,7 +116,7 @@ Public Class Form1
                         FileListBox.Items.Add(objReader.ReadLine)
                     Next
                     lblLocal.Text = FileListBox.Items(0).ToString
-                    lblLocal.Text = lblLocal.Text.Remove(lblLocal.Text.LastIndexOf("\"))
+                    lblLocal.Text = lblLocal.Text.Remove(lblLocal.Text.LastIndexOfAny("\/"))
                 End If
                 objReader.Close()
             End If
@@ -474,7 +474,7 @@ Public Class Form1
 
             FileListBox.Items.AddRange(OpenFileDialog1.FileNames)
             lblLocal.Text = OpenFileDialog1.FileName.Replace(OpenFileDialog1.SafeFileName, "")
-            lblLocal.Text = lblLocal.Text.Remove(lblLocal.Text.LastIndexOf("\"))
+            lblLocal.Text = lblLocal.Text.Remove(lblLocal.Text.LastIndexOfAny("\/"))
 
         Catch ex As Exception
             subroutineName = "Populate Host List"
@@ -523,7 +523,7 @@ Public Class Form1
 
                 End If
 
-                TargetDirectory = FolderBrowserDialog1.SelectedPath & "\" & SelectedString
+                TargetDirectory = Path.Combine(FolderBrowserDialog1.SelectedPath, SelectedString)
                 lblLocal.Text = FolderBrowserDialog1.SelectedPath
 
 
@@ -835,6 +835,7 @@ Public Class Form1
             Else
 
                 HostResponseLabel.Text = "An error has occurred"
+                UploadCompleteFlag = True
 
                 subroutineName = "upload"
                 errormessage = ex.ToString
@@ -882,7 +883,7 @@ Public Class Form1
                     FileListBox.SelectedItem = FileListBox.SelectedIndex
                     FileListBoxSelectedItem = FileListBox.SelectedItem
 
-                    UploadFilename = FileListBoxSelectedItem.Remove(0, FileListBoxSelectedItem.LastIndexOf("\") + 1)
+                    UploadFilename = FileListBoxSelectedItem.Remove(0, FileListBoxSelectedItem.LastIndexOfAny("\/") + 1)
 
                     Call Upload()
 
@@ -896,7 +897,7 @@ Public Class Form1
 
             Else
                 If FileListBoxSelectedItem <> "" Then
-                    UploadFilename = FileListBoxSelectedItem.Remove(0, FileListBoxSelectedItem.LastIndexOf("\") + 1)
+                    UploadFilename = FileListBoxSelectedItem.Remove(0, FileListBoxSelectedItem.LastIndexOfAny("\/") + 1)
                 End If
 
                 Call Upload()
@@ -1554,7 +1555,7 @@ Public Class Form1
             strdate = timenow.ToString("h:mm:ss tt")
 
 
-            path = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Gallavex\FileUploader\" & "errorlog.txt"
+            path = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\gallavex\FileUploader\" & "errorlog.txt"
 
             If My.Computer.FileSystem.FileExists(path) Then
 
@@ -1585,7 +1586,7 @@ Public Class Form1
     Private Sub FileListBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles FileListBox.SelectedIndexChanged
         Try
             lblLocal.Text = FileListBox.SelectedItem.ToString
-            lblLocal.Text = lblLocal.Text.Remove(lblLocal.Text.LastIndexOf("\"))
+            lblLocal.Text = lblLocal.Text.Remove(lblLocal.Text.LastIndexOfAny("\/"))
         Catch ex As Exception
 
         End Try
