@@ -54,7 +54,7 @@ Public Module Ui
     ''' on a new thread, where My.Forms makes new forms, and closes them after.</summary>
     Public Sub Run(body As Action, ParamArray files() As String)
         If Directory.Exists(DataFolder) Then Directory.Delete(DataFolder, True)
-        Directory.CreateDirectory(DataFolder)
+        If files.Length > 0 Then Directory.CreateDirectory(DataFolder)
         For Each entry In Directory.GetFileSystemEntries(FtpServer.Root)
             If Directory.Exists(entry) Then Directory.Delete(entry, True) Else File.Delete(entry)
         Next
@@ -97,15 +97,35 @@ Public Module Ui
         Return True
     End Function
 
-    ''' <summary>Connects Form1 to the tests' FTP server as Host > Add New Host... does, and waits for the listing.</summary>
-    Public Sub Connect()
-        Dim form4 = MyProject.Forms.Form4
-        form4.Show()
-        form4.HostnameTextBox.Text = FtpServer.Host
-        form4.UsernameTextBox.Text = "user"
-        form4.PasswordTextBox.Text = "pass"
-        form4.SaveButton.PerformClick()
+    ''' <summary>The credentials file's lines for the tests' FTP server.</summary>
+    Public Const SavedHost As String = FtpServer.Host & vbCrLf & "user" & vbCrLf & "pass" & vbCrLf
+
+    ''' <summary>Picks a host under Host > Select Host, as a click on it does, and waits for the listing.</summary>
+    Public Sub Connect(Optional index As Integer = 0)
+        Dim item = Main.SelectHostToolStripMenuItem.DropDownItems(index)
+        item.Select()
+        item.PerformClick()
         Assert.True(WaitFor(Function() Main.HostConnected AndAlso Not Main.Timer_Gif.Enabled))
+    End Sub
+
+    ''' <summary>Writes a local file for the program to upload, and gives its path.</summary>
+    Public Function LocalFile(name As String, text As String) As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "fileuploader-local")
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, name), text)
+        Return Path.Combine(folder, name)
+    End Function
+
+    ''' <summary>Opens a menu as a click on it does, then clicks one of its items.</summary>
+    Public Sub Choose(menu As ToolStripDropDownItem, item As ToolStripItem)
+        menu.ShowDropDown()
+        item.PerformClick()
+    End Sub
+
+    ''' <summary>Opens a context menu as a right-click does, then clicks one of its items.</summary>
+    Public Sub Choose(menu As ContextMenuStrip, item As ToolStripItem)
+        menu.Show(Main, Drawing.Point.Empty)
+        item.PerformClick()
     End Sub
 
     ''' <summary>The listing's texts as Form1 shows them.</summary>
@@ -113,12 +133,34 @@ Public Module Ui
         Return Main.FtpListViewBox.Items.Cast(Of ListViewItem).Select(Function(item) item.Text.TrimEnd()).ToArray()
     End Function
 
-    ''' <summary>Selects a listed host item as a click on it does.</summary>
-    Public Sub SelectRemote(name As String)
-        Dim item = Main.FtpListViewBox.Items.Cast(Of ListViewItem).First(Function(i) i.Text.TrimEnd() = name)
-        item.Selected = True
-        Main.SelectedString = name
+    ''' <summary>Calls one of Form1's own event handlers, as the event does.</summary>
+    Public Sub Handle(handler As String, sender As Object, Optional e As EventArgs = Nothing)
+        GetType(File_Uploader.Form1).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Invoke(Main, {sender, If(e, EventArgs.Empty)})
     End Sub
+
+    ''' <summary>Clicks a listed host item.</summary>
+    Public Sub SelectRemote(name As String)
+        Main.FtpListViewBox.Items.Cast(Of ListViewItem).First(Function(i) i.Text.TrimEnd() = name).Selected = True
+        Handle("FtpListViewBox_MouseClick_1", Main.FtpListViewBox, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+    End Sub
+
+    ''' <summary>Clicks a file in the local list.</summary>
+    Public Sub SelectLocal(index As Integer)
+        Main.FileListBox.SelectedIndex = index
+        Handle("FileListBox_Click", Main.FileListBox)
+    End Sub
+
+    ''' <summary>Puts a file in the FTP server's folder.</summary>
+    Public Sub Serve(name As String, text As String)
+        File.WriteAllText(Path.Combine(FtpServer.Root, name), text)
+    End Sub
+
+    ''' <summary>The file's text in the FTP server's folder, or Nothing.</summary>
+    Public Function Served(name As String) As String
+        Dim file = Path.Combine(FtpServer.Root, name)
+        Return If(IO.File.Exists(file), IO.File.ReadAllText(file), Nothing)
+    End Function
 
     ''' <summary>Waits for the next modal window, lets prepare fill it in, and clicks its button with this text.
     ''' The returned list gets the window's message once answered.</summary>
