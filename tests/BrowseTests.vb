@@ -1,5 +1,3 @@
-Imports File_Uploader.My
-
 <Collection("program")>
 Public Class BrowseTests
 

@@ -1,7 +1,6 @@
 Imports System.Net.Sockets
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
-Imports File_Uploader.My
 
 ''' <summary>Debian's pyftpdlib on 127.0.0.1:2121 over a folder of the tests' own, one for the whole run.</summary>
 Public Class FtpServer

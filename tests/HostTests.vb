@@ -1,5 +1,3 @@
-Imports File_Uploader.My
-
 <Collection("program")>
 Public Class HostTests
     Private ReadOnly Credentials As String = Path.Combine(DataFolder, "FileUploaderCredentials.txt")
