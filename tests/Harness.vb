@@ -99,6 +99,9 @@ Public Module Ui
     ''' <summary>The credentials file's lines for the tests' FTP server.</summary>
     Public Const SavedHost As String = FtpServer.Host & vbCrLf & "user" & vbCrLf & "pass" & vbCrLf
 
+    ''' <summary>A credentials file with an unreachable host before the tests' FTP server.</summary>
+    Public Const TwoSavedHosts As String = "first.example" & vbCrLf & "u1" & vbCrLf & "p1" & vbCrLf & SavedHost
+
     ''' <summary>Picks a host under Host > Select Host, as a click on it does, and waits for the listing.</summary>
     Public Sub Connect(Optional index As Integer = 0)
         Dim item = Main.SelectHostToolStripMenuItem.DropDownItems(index)
@@ -111,8 +114,9 @@ Public Module Ui
     Public Function LocalFile(name As String, text As String) As String
         Dim folder = Path.Combine(Path.GetTempPath(), "fileuploader-local")
         Directory.CreateDirectory(folder)
-        File.WriteAllText(Path.Combine(folder, name), text)
-        Return Path.Combine(folder, name)
+        Dim file = Path.Combine(folder, name)
+        IO.File.WriteAllText(file, text)
+        Return file
     End Function
 
     ''' <summary>Opens a menu as a click on it does, then clicks one of its items.</summary>

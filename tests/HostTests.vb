@@ -54,7 +54,7 @@ Public Class HostTests
                 Assert.Equal("pass", Main.Password)
                 Assert.Equal("ftp://" & FtpServer.Host, Main.HostLabel.Text)
                 Assert.Equal({"seen.txt"}, Listing())
-            End Sub, "FileUploaderCredentials.txt", "first.example" & vbCrLf & "u1" & vbCrLf & "p1" & vbCrLf & SavedHost)
+            End Sub, "FileUploaderCredentials.txt", TwoSavedHosts)
     End Sub
 
     <Fact>
@@ -67,6 +67,6 @@ Public Class HostTests
                 form5.btn_RemoveItem.PerformClick()
                 Assert.Equal({FtpServer.Host, "user", "pass"}, File.ReadAllLines(Credentials))
                 Assert.Equal({FtpServer.Host}, Main.SelectHostToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
-            End Sub, "FileUploaderCredentials.txt", "first.example" & vbCrLf & "u1" & vbCrLf & "p1" & vbCrLf & SavedHost)
+            End Sub, "FileUploaderCredentials.txt", TwoSavedHosts)
     End Sub
 End Class

@@ -14,7 +14,7 @@ Public Class StartTests
                 Assert.True(Main.UploadMenuItem.Checked)
                 Assert.Equal(30, Main.XferInterval)
             End Sub,
-            "FileUploaderCredentials.txt", "first.example" & vbCrLf & "u1" & vbCrLf & "p1" & vbCrLf & SavedHost,
+            "FileUploaderCredentials.txt", TwoSavedHosts,
             "FileUploaderListBox.txt", "/tmp/x/a.txt" & vbCrLf,
             "FileUploadersettings.txt", "1" & vbCrLf & "30" & vbCrLf)
     End Sub
@@ -42,7 +42,7 @@ Public Class StartTests
         Run(Sub()
                 Start()
                 Choose(Main.HelpToolStripMenuItem, Main.ContentsToolStripMenuItem)
-                Dim usage = File_Uploader.My.MyProject.Forms.Form3
+                Dim usage = MyProject.Forms.Form3
                 Assert.True(usage.Visible)
                 Assert.Contains("Add New Host", usage.RichTextBox1.Text)
                 Assert.Equal("FileUploader v1.34", Main.FileUploaderV1ToolStripMenuItem.Text)

@@ -115,7 +115,7 @@ Public Class TransferTests
         Run(Sub()
                 Start()
                 Connect()
-                Dim appears = Threading.Tasks.Task.Delay(1000).ContinueWith(Sub(t) File.WriteAllText(local, "late"))
+                Threading.Tasks.Task.Delay(1000).ContinueWith(Sub(t) File.WriteAllText(local, "late"))
                 Choose(Main.EditToolStripMenuItem, Main.UploadAllToolStripMenuItem)
                 Assert.Equal("late", Served("late.txt"))
                 Assert.False(File.Exists(Path.Combine(DataFolder, "errorlog.txt")))
