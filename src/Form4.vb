@@ -52,9 +52,11 @@ Public Class Form4
                     sw = File.CreateText(Form1.credentialPath)
                     sw.Flush()
                     sw.Close()
+                    Form1.readcount = 0
 
                 End If
-                If Form1.readcount < 31 Then
+                Dim listed = Form1.SelectHostToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Any(Function(item) item.Text = Form1.Hostname)
+                If Form1.readcount < 31 And Not listed Then
                     sw = File.AppendText(Form1.credentialPath)
                     sw.WriteLine(HostnameTextBox.Text)
                     sw.WriteLine(UsernameTextBox.Text)
@@ -62,9 +64,9 @@ Public Class Form4
                     sw.Flush()
                     sw.Close()
                 End If
-                If Not Form1.SelectHostToolStripMenuItem.DropDownItems.ToString.Contains(Form1.Hostname) _
-                    Or Form1.SelectHostToolStripMenuItem.DropDownItems.Count <= 10 _
-                    Or Not Form1.SelectHostToolStripMenuItem.DropDownItems.ToString.Contains("System.Windows.Forms.ToolStripMenuItem") Then
+                If Not listed _
+                    And Form1.SelectHostToolStripMenuItem.DropDownItems.Count <= 10 _
+                    And Not Form1.SelectHostToolStripMenuItem.DropDownItems.ToString.Contains("System.Windows.Forms.ToolStripMenuItem") Then
                     Form1.SelectHostToolStripMenuItem.DropDownItems.Add(Form1.Hostname)
                 End If
 

@@ -22,7 +22,7 @@ Public Class Form5
             objSer.Close()
             Dim f2 = New StreamReader(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\gallavex\FileUploader\FileUploaderCredentials.txt")
 
-            For i = 0 To Form1.readcount
+            For i = 0 To Form1.readcount - 1
                 newItem = f2.ReadLine
                 ListView1.Items.Add(newItem)
             Next

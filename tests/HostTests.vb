@@ -27,7 +27,12 @@ Public Class HostTests
                 Assert.Equal({FtpServer.Host, "user", "pass"}, File.ReadAllLines(Credentials))
                 Assert.Equal({FtpServer.Host}, Main.SelectHostToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
                 Assert.Equal({"top.txt"}, Listing())
-            End Sub)
+                Choose(Main.HostToolStripMenuItem, Main.NewHostToolStripMenuItem)
+                AddHost("pass")
+                Assert.True(WaitFor(Function() Not form4.Visible, 15))
+                Assert.Equal({FtpServer.Host, "user", "pass"}, File.ReadAllLines(Credentials))
+                Assert.Equal(1, Main.SelectHostToolStripMenuItem.DropDownItems.Count)
+            End Sub, "FileUploaderListBox.txt", String.Join(vbCrLf, Enumerable.Repeat("/tmp/x/a.txt", 31)))
     End Sub
 
     <Fact>
@@ -63,6 +68,7 @@ Public Class HostTests
                 Start()
                 Choose(Main.HostToolStripMenuItem, Main.RemoveHostMenuItem)
                 Dim form5 = MyProject.Forms.Form5
+                Assert.Equal({"first.example", FtpServer.Host}, form5.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                 form5.ListView1.Items(0).Selected = True
                 form5.btn_RemoveItem.PerformClick()
                 Assert.Equal({FtpServer.Host, "user", "pass"}, File.ReadAllLines(Credentials))
