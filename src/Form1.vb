@@ -547,6 +547,9 @@ Public Class Form1
                 FileListBox.Refresh()
 
 
+            Else
+                DownloadNotOkay = True
+                Exit Sub
             End If
             Call Download()
 
@@ -647,6 +650,7 @@ Public Class Form1
                 Using Gnet As FileStream = File.Create(TargetDirectory)
                     hostresponse.GetResponseStream.CopyTo(Gnet)
                 End Using
+                hostresponse.Close()
 
                 For i = 35 To 99
 
@@ -783,7 +787,7 @@ Public Class Form1
             End If
 
             'copy file to a temp file to avoid 'can't open file' errors caused by file in use 
-            TempFileName = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\gallavex\FileUploader\" & "TempFile" & FileListBox.SelectedItem.ToString.Substring(FileListBox.SelectedItem.ToString.LastIndexOf("."))
+            TempFileName = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\gallavex\FileUploader\" & "TempFile" & Path.GetExtension(FileListBox.SelectedItem.ToString)
             My.Computer.FileSystem.CopyFile(FileListBoxSelectedItem.ToString, TempFileName, True)
             'disable progress bar countdown
             UploadIntervalTimer.Enabled = False
@@ -1012,9 +1016,6 @@ Public Class Form1
 
                 folder_name = SelectedString.TrimEnd(" ")
 
-                If folder_name.Contains(" ") Then
-                    folder_name = """" & folder_name & """"
-                End If
                 TempHostName = "ftp://" & Hostname & "/" & folder_name
             End If
 
@@ -1577,7 +1578,7 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripComboBox1_TextChanged(sender As Object, e As System.EventArgs) Handles ToolStripComboBox1.TextChanged
-        If ToolStripComboBox1.Text = "" Then Exit Sub
+        If Not IsNumeric(ToolStripComboBox1.Text) Then Exit Sub
         XferInterval = CInt(ToolStripComboBox1.Text)
         My.Settings.c_box1 = ToolStripComboBox1.Text
         My.Settings.Save()

@@ -27,6 +27,8 @@ Public Class StartTests
                 Assert.True(Directory.Exists(DataFolder))
                 Main.UploadMenuItem.PerformClick()
                 Main.ToolStripComboBox1.Text = "40"
+                Main.ToolStripComboBox1.Text = "4x"
+                Assert.Equal(40, Main.XferInterval)
                 Main.FileListBox.Items.Add(local)
                 Main.Close()
                 Start()

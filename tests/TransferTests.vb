@@ -16,6 +16,14 @@ Public Class TransferTests
                 Assert.Equal({Path.Combine(folder, "down.txt") & " already exists." & vbNewLine & "Do you want to overwrite it?"}, asked)
                 Assert.Equal("new", File.ReadAllText(Path.Combine(folder, "down.txt")))
                 Assert.Equal({Path.Combine(folder, "down.txt")}, Main.FileListBox.Items.Cast(Of String))
+                Serve("other.txt", "other")
+                Choose(Main.ContextMenuStrip1, Main.RefreshToolStripMenuItem)
+                Assert.True(WaitFor(Function() Listing().Contains("other.txt")))
+                SelectRemote("other.txt")
+                Answer("Cancel")
+                Choose(Main.ContextMenuStrip1, Main.DownloadToolStripMenuItem)
+                Assert.Equal("new", File.ReadAllText(Path.Combine(folder, "down.txt")))
+                Assert.False(Main.TimerError.Enabled)
             End Sub, "FileUploaderCredentials.txt", SavedHost)
     End Sub
 
@@ -43,14 +51,14 @@ Public Class TransferTests
 
     <Fact>
     Public Sub UploadAllStoresEachListedFileUnderItsOwnName()
-        Dim first = LocalFile("up1.txt", "one"), second = LocalFile("up2.txt", "two")
+        Dim first = LocalFile("up1.txt", "one"), second = LocalFile("up2", "two")
         Run(Sub()
                 Start()
                 Connect()
                 Choose(Main.EditToolStripMenuItem, Main.UploadAllToolStripMenuItem)
                 Assert.Equal("one", Served("up1.txt"))
-                Assert.Equal("two", Served("up2.txt"))
-                Assert.True(WaitFor(Function() Listing().SequenceEqual({"up1.txt", "up2.txt"})))
+                Assert.Equal("two", Served("up2"))
+                Assert.True(WaitFor(Function() Listing().SequenceEqual({"up2", "up1.txt"})))
             End Sub, "FileUploaderCredentials.txt", SavedHost, "FileUploaderListBox.txt", first & vbCrLf & second & vbCrLf)
     End Sub
 
