@@ -356,12 +356,7 @@ Public Class Form1
                 Do While Not line Is Nothing
 
 
-                    If line.Length > 60 Then
-                        line = line.Remove(57)
-                        line = line & "---"
-                    Else
-                        line = line.PadRight(60)
-                    End If
+                    line = line.PadRight(60)
 
 
                     If line.Contains(".") = False Then
@@ -692,7 +687,7 @@ Public Class Form1
             PercentageLabel.Text = CStr(DownloadPercentage) & "%"
             PercentageLabel.Refresh()
             UploadStatusLabel.Text = ""
-            UploadStatusLabel.Text = "Transfer complete"
+            If errorCount = 0 Then UploadStatusLabel.Text = "Transfer complete"
             UploadStatusLabel.Refresh()
             ProgressBar1.Maximum = XferInterval
             'reset interval timer/progress bar if repeat upload is clicked
@@ -857,7 +852,7 @@ Public Class Form1
             PercentageLabel.Text = CStr(DownloadPercentage) & "%"
             PercentageLabel.Refresh()
             UploadStatusLabel.Text = ""
-            UploadStatusLabel.Text = "Transfer complete"
+            If errorCount = 0 Then UploadStatusLabel.Text = "Transfer complete"
             UploadStatusLabel.Refresh()
             ProgressBar1.Maximum = XferInterval
             'reset interval timer/progress bar if repeat upload is clicked
@@ -1085,6 +1080,7 @@ Public Class Form1
                     HostLabel.Text = TempHostName
 
                     HostResponseLabel.Text = hostresponse.StatusDescription.Remove(0, 3)
+                    hostresponse.Close()
 
                     fret = Nothing
                 Catch wex As WebException
@@ -1165,6 +1161,7 @@ Public Class Form1
 
                         hostresponse = CType(myrequest.GetResponse, FtpWebResponse)
                         HostResponseLabel.Text = hostresponse.StatusDescription.Remove(0, 3)
+                        hostresponse.Close()
                         myrequest = Nothing
 
                     Catch wex
@@ -1201,6 +1198,7 @@ Public Class Form1
 
                         hostresponse1 = CType(myrequest1.GetResponse, FtpWebResponse)
                         HostResponseLabel.Text = hostresponse1.StatusDescription.Remove(0, 3)
+                        hostresponse1.Close()
                         myrequest1 = Nothing
                     Catch wex1
                         HostResponseLabel.Text = CType(wex1.Response, FtpWebResponse).StatusDescription.Remove(0, 3)
