@@ -75,12 +75,8 @@ Public Class Form5
             'Write new list to credential text file
             Dim objWriter As New System.IO.StreamWriter(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\gallavex\FileUploader\FileUploaderCredentials.txt")
             For i = 0 To ListView1.Items.Count - 1
-                If (i < ListView1.Items.Count - 1) Then
-                    'Writes all items to the credentials file, the last one without a line break
-                    objWriter.WriteLine(ListView1.Items(i).Text)
-                Else
-                    objWriter.Write(ListView1.Items(i).Text)
-                End If
+                'Writes all items to the credentials file, each with a line break as Form4 writes them
+                objWriter.WriteLine(ListView1.Items(i).Text)
             Next
             objWriter.Close()
 

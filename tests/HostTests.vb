@@ -69,10 +69,16 @@ Public Class HostTests
                 Choose(Main.HostToolStripMenuItem, Main.RemoveHostMenuItem)
                 Dim form5 = MyProject.Forms.Form5
                 Assert.Equal({"first.example", FtpServer.Host}, form5.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-                form5.ListView1.Items(0).Selected = True
+                form5.ListView1.Items(1).Selected = True
                 form5.btn_RemoveItem.PerformClick()
-                Assert.Equal({FtpServer.Host, "user", "pass"}, File.ReadAllLines(Credentials))
-                Assert.Equal({FtpServer.Host}, Main.SelectHostToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+                Assert.Equal({"first.example", "u1", "p1"}, File.ReadAllLines(Credentials))
+                Assert.Equal({"first.example"}, Main.SelectHostToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+                Choose(Main.HostToolStripMenuItem, Main.NewHostToolStripMenuItem)
+                AddHost("pass")
+                Assert.True(WaitFor(Function() Not MyProject.Forms.Form4.Visible, 15))
+                Assert.Equal({"first.example", "u1", "p1", FtpServer.Host, "user", "pass"}, File.ReadAllLines(Credentials))
+                Main.PopulateHostList()
+                Assert.Equal({"first.example", FtpServer.Host}, Main.SelectHostToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
             End Sub, "FileUploaderCredentials.txt", TwoSavedHosts)
     End Sub
 End Class
