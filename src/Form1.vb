@@ -164,7 +164,7 @@ Public Class Form1
 
                 If dropDownItem.Selected Then
 
-                    menuindex = CInt(SelectHostToolStripMenuItem.DropDown.Items.IndexOf(dropDownItem).ToString)
+                    menuindex = SelectHostToolStripMenuItem.DropDown.Items.IndexOf(dropDownItem)
                     Exit For
                 End If
 
@@ -1017,8 +1017,6 @@ Public Class Form1
             If SelectedString.Contains(".") = False And folder_counter = 2 Then
 
 
-                SelectedString = SelectedString
-
                 If SelectedString.Contains("/") Then
                     folder_name = ""
 
@@ -1141,8 +1139,6 @@ Public Class Form1
                 If SelectedString.Contains("/") Then
 
                     SelectedString = SelectedString.Remove(0, SelectedString.IndexOf("/") + 1)
-
-                    SelectedString = SelectedString
 
                 End If
 
