@@ -614,7 +614,7 @@ Public Class Form1
 
     Sub Download()
 
-        Dim fret As FtpWebRequest
+        Dim myrequest As FtpWebRequest
         Dim hostresponse As FtpWebResponse
         Dim i As Integer
 
@@ -630,20 +630,20 @@ Public Class Form1
                 UploadStatusLabel.Text = "Downloading " & SelectedString
                 UploadStatusLabel.Refresh()
 
-                fret = CType(FtpWebRequest.Create(New Uri(TempHostName & "/" & SelectedString)), FtpWebRequest)
-                fret.Method = WebRequestMethods.Ftp.DownloadFile
-                fret.Credentials = New NetworkCredential(Username, Password)
-                fret.UsePassive = False
+                myrequest = CType(FtpWebRequest.Create(New Uri(TempHostName & "/" & SelectedString)), FtpWebRequest)
+                myrequest.Method = WebRequestMethods.Ftp.DownloadFile
+                myrequest.Credentials = New NetworkCredential(Username, Password)
+                myrequest.UsePassive = False
 
-                hostresponse = CType(fret.GetResponse, FtpWebResponse)
+                hostresponse = CType(myrequest.GetResponse, FtpWebResponse)
 
                 ProgressBar1.Value = 35
                 DownloadPercentage = 35
                 PercentageLabel.Text = CStr(DownloadPercentage) & "%"
                 PercentageLabel.Refresh()
 
-                Using Gnet As FileStream = File.Create(TargetDirectory)
-                    hostresponse.GetResponseStream.CopyTo(Gnet)
+                Using localFile As FileStream = File.Create(TargetDirectory)
+                    hostresponse.GetResponseStream.CopyTo(localFile)
                 End Using
                 hostresponse.Close()
 
@@ -762,7 +762,7 @@ Public Class Form1
         Dim stream As Stream
 
         Dim streambytes() As Byte
-        Dim fret As FtpWebRequest
+        Dim myrequest As FtpWebRequest
         Dim i As Integer
 
         If DownloadMenuItem.Checked = True Then
@@ -793,15 +793,15 @@ Public Class Form1
             ProgressBar1.Refresh()
             PercentageLabel.Refresh()
 
-            fret = CType(FtpWebRequest.Create(TempHostName & "/" & UploadFilename), FtpWebRequest)
-            fret.Method = WebRequestMethods.Ftp.UploadFile
-            fret.KeepAlive = False
+            myrequest = CType(FtpWebRequest.Create(TempHostName & "/" & UploadFilename), FtpWebRequest)
+            myrequest.Method = WebRequestMethods.Ftp.UploadFile
+            myrequest.KeepAlive = False
 
-            fret.Credentials = New NetworkCredential(Username, Password)
-            fret.UsePassive = True
+            myrequest.Credentials = New NetworkCredential(Username, Password)
+            myrequest.UsePassive = True
             streambytes = File.ReadAllBytes(TempFileName)
 
-            stream = fret.GetRequestStream()
+            stream = myrequest.GetRequestStream()
             stream.Write(streambytes, 0, streambytes.Length)
             stream.Close()
             stream.Dispose()
@@ -1048,7 +1048,7 @@ Public Class Form1
     Sub CreateNewFolder()
 
 
-        Dim fret As FtpWebRequest
+        Dim myrequest As FtpWebRequest
         Dim hostresponse As FtpWebResponse
 
         Try
@@ -1064,12 +1064,12 @@ Public Class Form1
 
                 Try
 
-                    fret = CType(FtpWebRequest.Create(TempHostName & "/" & NewFolderName), FtpWebRequest)
+                    myrequest = CType(FtpWebRequest.Create(TempHostName & "/" & NewFolderName), FtpWebRequest)
 
-                    fret.Credentials = New NetworkCredential(Username, Password)
-                    fret.Method = WebRequestMethods.Ftp.MakeDirectory
+                    myrequest.Credentials = New NetworkCredential(Username, Password)
+                    myrequest.Method = WebRequestMethods.Ftp.MakeDirectory
 
-                    hostresponse = fret.GetResponse
+                    hostresponse = myrequest.GetResponse
 
                     TempHostName = TempHostName & "/" & NewFolderName
 
@@ -1080,7 +1080,7 @@ Public Class Form1
                     HostResponseLabel.Text = hostresponse.StatusDescription.Remove(0, 3)
                     hostresponse.Close()
 
-                    fret = Nothing
+                    myrequest = Nothing
                 Catch wex As WebException
                     HostResponseLabel.Text = CType(wex.Response, FtpWebResponse).StatusDescription.Remove(0, 3)
 
