@@ -6,7 +6,6 @@ Imports System.IO
 ''' </summary>
 Public Class Form5
 
-    'Form Visual Layer/Graphic Elements
     Public mylist As New List(Of ListViewItem) 'list for holding item data
     Public newItem As String
     Private Sub Form5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -36,7 +35,7 @@ Public Class Form5
             'adjust list for proper layout
             ListView1.Items.Clear()
             ' Step 3 picks mylist items 0, 3, 6 and so on, which are the host lines.
-            For i = 0 To mylist.Count - 1 Step 2 + 1
+            For i = 0 To mylist.Count - 1 Step 3
                 ListView1.Items.Add(mylist(i))
             Next
 
@@ -83,7 +82,7 @@ Public Class Form5
             'Adjust list for proper display
             ListView1.Clear()
             ' Goes back to showing only the first line of each three-line record.
-            For i = 0 To mylist.Count - 1 Step 2 + 1
+            For i = 0 To mylist.Count - 1 Step 3
                 ListView1.Items.Add(mylist(i))
             Next
             Form1.PopulateHostList()

@@ -1,6 +1,5 @@
 Public Class Form6
 
-    'Form Layer Visual Graphic Elements
     'Display informs user that the update could not be installed and offers the package download link
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Hides the window instead of closing it, so the same instance is kept and can be shown
